@@ -1,6 +1,6 @@
 Imports System.Drawing.Printing
 Imports Microsoft.Office.Interop
-Public Class frmPrinterSettings_sik
+Public Class frmPrinterSettings
 
     Private LogoTry As Integer = 0
     Private NormalTry As Integer = 0
