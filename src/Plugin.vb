@@ -81,6 +81,7 @@ Public Class Plugin
                     Catch ex As Exception
                         ErrorCode = -1
                         Error_Message = ex.Message
+                        Exit Function
                     End Try
                     Me.Finalize()
                 Case Else
