@@ -136,7 +136,7 @@ Public Class frmPrinterSettings
 
     Private Sub SaveSettings()
         ' Output mode replaces any earlier file for this printer.
-        FileOpen(1, "h:\tssettings\printerconfig\" & tvPrinters.SelectedNode.Text & ".cfg", OpenMode.Output)
+        FileOpen(1, Filepath & tvPrinters.SelectedNode.Text & ".cfg", OpenMode.Output)
 
 
         ' The file holds four values, one per line, in this order; anything reading it must use

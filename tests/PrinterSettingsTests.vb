@@ -1,0 +1,105 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+' Runs the dialog under Xvfb against the CUPS queues. The plug-in's settings path has no folders
+' under Mono: each .cfg is a file of that whole name in the working directory.
+Public Class PrinterSettingsTests
+    Private Const Folder As String = "H:\tssettings\PrinterConfig\"
+    Private ReadOnly Printers As List(Of String) = PrinterSettings.InstalledPrinters.Cast(Of String)().OrderBy(Function(p) p).ToList()
+
+    Sub New()
+        Printers.ForEach(Sub(p) File.Delete(Folder & p & ".cfg"))
+    End Sub
+
+    Private Shared Function Nodes(ByVal oForm As Form) As TreeNodeCollection
+        Return Driver.Find(Of TreeView)(oForm, "tvPrinters").Nodes
+    End Function
+
+    Private Shared Sub CloseWindow(ByVal oForm As Form)
+        Driver.Find(Of Button)(oForm, "Button2").PerformClick()
+    End Sub
+
+    <Fact>
+    Sub ListsPrintersSortedWithDefaultSelectedAndMarksSettings()
+        File.WriteAllText(Folder & Printers(0) & ".cfg", "")
+        Dim oWord As New Word.Application()
+        Dim texts As List(Of String) = Nothing, images As List(Of Integer) = Nothing, selected As String = Nothing
+        Dim oPlugin = New Driver().Add("Druckerdefinitionen",
+            Sub(f)
+                texts = Nodes(f).Cast(Of TreeNode)().Select(Function(n) n.Text).ToList()
+                images = Nodes(f).Cast(Of TreeNode)().Select(Function(n) n.ImageIndex).ToList()
+                selected = Driver.Find(Of TreeView)(f, "tvPrinters").SelectedNode.Text
+                CloseWindow(f)
+            End Sub).Run(oWord)
+
+        Assert.True(Printers.Count >= 2, "CUPS-Warteschlangen fehlen")
+        Assert.Equal(Printers, texts)
+        Assert.Equal({0}.Concat(Enumerable.Repeat(1, Printers.Count - 1)), images)
+        Assert.Equal(New PrinterSettings().PrinterName, selected)
+        Assert.Equal(1, oWord.Documents.Count)
+        Assert.Equal(0, oPlugin.ErrorCode)
+        Assert.Equal("Keine Fehler", oPlugin.ErrorMessage)
+    End Sub
+
+    <Fact>
+    Sub SortNodesSortsBothWays()
+        Dim oTree As New TreeView()
+        oTree.Nodes.AddRange({"c", "a", "d", "b"}.Select(Function(s) New TreeNode(s)).ToArray())
+        Dim descending As String = Nothing, ascending As String = Nothing
+        Dim Texts = Function() String.Concat(oTree.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text))
+        Call New Driver().Add("Druckerdefinitionen",
+            Sub(f)
+                CType(f, frmPrinterSettings).SortNodes(oTree.Nodes, False)
+                descending = Texts()
+                CType(f, frmPrinterSettings).SortNodes(oTree.Nodes)
+                ascending = Texts()
+                CloseWindow(f)
+            End Sub).Run(New Word.Application())
+        Assert.Equal("dcba", descending)
+        Assert.Equal("abcd", ascending)
+    End Sub
+
+    <Fact>
+    Sub FailureToOpenReachesTheHost()
+        Dim oPlugin As PluginAPI.IPlugin = New Plugin()
+        oPlugin.Start(Nothing, "PrinterSettings", Nothing)
+        Assert.Equal(-1, oPlugin.ErrorCode)
+        Assert.Equal(Assert.Throws(Of NullReferenceException)(Sub() CType(Nothing, Word.Application).Documents.Add()).Message, oPlugin.ErrorMessage)
+    End Sub
+
+    <Fact>
+    Sub WeiterRecordsTraysAndAChangeOfPrinterClearsSteps()
+        Dim printer As String = Printers(0)
+        Dim steps As String = Nothing, afterChange As String = Nothing, image As Integer = -1, imageAgain As Integer = -1
+        Dim Answer = Sub(f As Form, first As Integer, other As Integer)
+                         Driver.Find(Of NumericUpDown)(f, "ErsteSeite").Value = first
+                         Driver.Find(Of NumericUpDown)(f, "RestlicheSeiten").Value = other
+                         CType(f.AcceptButton, Button).PerformClick()
+                     End Sub
+        Dim Shown = Function(f As Form) String.Join(",", {"OK2", "NOK2", "OK3", "NOK3"}.Select(Function(n) Driver.Find(Of PictureBox)(f, n).Visible))
+        Call New Driver().Add("Druckerdefinitionen",
+            Sub(f)
+                Driver.Find(Of TreeView)(f, "tvPrinters").SelectedNode = Nodes(f).Cast(Of TreeNode)().First(Function(n) n.Text = printer)
+                Driver.Find(Of Button)(f, "Button1").PerformClick()
+            End Sub).Add("Seite einrichten", Sub(f) Answer(f, 1, 2)) _
+            .Add("Seite einrichten", Sub(f) Answer(f, 4, 5)) _
+            .Add("Druckerdefinitionen",
+            Sub(f)
+                steps = Shown(f)
+                image = Driver.Find(Of TreeView)(f, "tvPrinters").SelectedNode.ImageIndex
+                Driver.Find(Of TreeView)(f, "tvPrinters").SelectedNode = Nodes(f)(1)
+                afterChange = Shown(f)
+                CloseWindow(f)
+            End Sub).Run(New Word.Application())
+        Call New Driver().Add("Druckerdefinitionen",
+            Sub(f)
+                imageAgain = Nodes(f).Cast(Of TreeNode)().First(Function(n) n.Text = printer).ImageIndex
+                CloseWindow(f)
+            End Sub).Run(New Word.Application())
+
+        Assert.Equal({"1", "2", "4", "5"}, File.ReadAllLines(Folder & printer & ".cfg"))
+        Assert.Equal("True,False,True,False", steps)
+        Assert.Equal(0, image)
+        Assert.Equal("False,True,False,True", afterChange)
+        Assert.Equal(0, imageAgain)
+    End Sub
+End Class
