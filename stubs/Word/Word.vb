@@ -2,11 +2,11 @@
 ' is not to be had here. It holds only what the plug-in calls.
 
 Public Enum WdWordDialog
-    wdDialogFilePageSetup = 178
+    wdDialogFilePageSetup
 End Enum
 
 Public Enum WdWordDialogTab
-    wdDialogFilePageSetupTabPaper = 150001
+    wdDialogFilePageSetupTabPaper
 End Enum
 
 Public Class Application
