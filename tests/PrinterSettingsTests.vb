@@ -10,8 +10,8 @@ Public Class PrinterSettingsTests
         Printers.ForEach(Sub(p) File.Delete(Folder & p & ".cfg"))
     End Sub
 
-    Private Shared Function Nodes(ByVal oForm As Form) As TreeNodeCollection
-        Return Driver.Find(Of TreeView)(oForm, "tvPrinters").Nodes
+    Private Shared Function Tree(ByVal oForm As Form) As TreeView
+        Return Driver.Find(Of TreeView)(oForm, "tvPrinters")
     End Function
 
     Private Shared Sub CloseWindow(ByVal oForm As Form)
@@ -25,9 +25,9 @@ Public Class PrinterSettingsTests
         Dim texts As List(Of String) = Nothing, images As List(Of Integer) = Nothing, selected As String = Nothing
         Dim oPlugin = New Driver().Add("Druckerdefinitionen",
             Sub(f)
-                texts = Nodes(f).Cast(Of TreeNode)().Select(Function(n) n.Text).ToList()
-                images = Nodes(f).Cast(Of TreeNode)().Select(Function(n) n.ImageIndex).ToList()
-                selected = Driver.Find(Of TreeView)(f, "tvPrinters").SelectedNode.Text
+                texts = Tree(f).Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text).ToList()
+                images = Tree(f).Nodes.Cast(Of TreeNode)().Select(Function(n) n.ImageIndex).ToList()
+                selected = Tree(f).SelectedNode.Text
                 CloseWindow(f)
             End Sub).Run(oWord)
 
@@ -78,21 +78,21 @@ Public Class PrinterSettingsTests
         Dim Shown = Function(f As Form) String.Join(",", {"OK2", "NOK2", "OK3", "NOK3"}.Select(Function(n) Driver.Find(Of PictureBox)(f, n).Visible))
         Call New Driver().Add("Druckerdefinitionen",
             Sub(f)
-                Driver.Find(Of TreeView)(f, "tvPrinters").SelectedNode = Nodes(f).Cast(Of TreeNode)().First(Function(n) n.Text = printer)
+                Tree(f).SelectedNode = Tree(f).Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = printer)
                 Driver.Find(Of Button)(f, "Button1").PerformClick()
             End Sub).Add("Seite einrichten", Sub(f) Answer(f, 1, 2)) _
             .Add("Seite einrichten", Sub(f) Answer(f, 4, 5)) _
             .Add("Druckerdefinitionen",
             Sub(f)
                 steps = Shown(f)
-                image = Driver.Find(Of TreeView)(f, "tvPrinters").SelectedNode.ImageIndex
-                Driver.Find(Of TreeView)(f, "tvPrinters").SelectedNode = Nodes(f)(1)
+                image = Tree(f).SelectedNode.ImageIndex
+                Tree(f).SelectedNode = Tree(f).Nodes(1)
                 afterChange = Shown(f)
                 CloseWindow(f)
             End Sub).Run(New Word.Application())
         Call New Driver().Add("Druckerdefinitionen",
             Sub(f)
-                imageAgain = Nodes(f).Cast(Of TreeNode)().First(Function(n) n.Text = printer).ImageIndex
+                imageAgain = Tree(f).Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = printer).ImageIndex
                 CloseWindow(f)
             End Sub).Run(New Word.Application())
 
