@@ -104,10 +104,18 @@ Public Class frmPrinterSettings
     End Function
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        ' Word offers the trays of its active printer, so the chosen printer is active while the
+        ' dialogs are open; Word's own printer comes back afterwards.
+        Dim WordPrinter As String = p_WDapp.ActivePrinter
+        p_WDapp.ActivePrinter = tvPrinters.SelectedNode.Text
 
         With p_WDapp.Application.Dialogs(Word.WdWordDialog.wdDialogFilePageSetup)
             .DefaultTab = Word.WdWordDialogTab.wdDialogFilePageSetupTabPaper
-            .Show()
+            ' Show returns -1 for OK; a cancelled dialog records nothing.
+            If .Show() <> -1 Then
+                p_WDapp.ActivePrinter = WordPrinter
+                Exit Sub
+            End If
         End With
         ' Word's page setup dialog is modal, so these trays are whatever the user left in the
         ' first dialog: first page for letterhead, other pages for plain paper.
@@ -118,13 +126,17 @@ Public Class frmPrinterSettings
 
         With p_WDapp.Application.Dialogs(Word.WdWordDialog.wdDialogFilePageSetup)
             .DefaultTab = Word.WdWordDialogTab.wdDialogFilePageSetupTabPaper
-            .Show()
+            If .Show() <> -1 Then
+                p_WDapp.ActivePrinter = WordPrinter
+                Exit Sub
+            End If
         End With
         ' The same dialog is shown a second time, so this pair is manual feed and envelopes.
         ManualTry = p_WDapp.Application.ActiveDocument.PageSetup.FirstPageTray
         EnvelopeTry = p_WDapp.Application.ActiveDocument.PageSetup.OtherPagesTray
         NOK3.Visible = False
         OK3.Visible = True
+        p_WDapp.ActivePrinter = WordPrinter
 
         SaveSettings()
 

@@ -68,9 +68,11 @@ Public Class PrinterSettingsTests
 
     <Fact>
     Sub WeiterRecordsTraysAndAChangeOfPrinterClearsSteps()
-        Dim printer As String = Printers(0)
-        Dim steps As String = Nothing, afterChange As String = Nothing, image As Integer = -1, imageAgain As Integer = -1
+        Dim printer As String = Printers.First(Function(p) p <> New PrinterSettings().PrinterName)
+        Dim oWord As New Word.Application()
+        Dim steps As String = Nothing, afterChange As String = Nothing, image As Integer = -1, imageAgain As Integer = -1, dialogPrinter As String = Nothing
         Dim Answer = Sub(f As Form, first As Integer, other As Integer)
+                         dialogPrinter = oWord.ActivePrinter
                          Driver.Find(Of NumericUpDown)(f, "ErsteSeite").Value = first
                          Driver.Find(Of NumericUpDown)(f, "RestlicheSeiten").Value = other
                          CType(f.AcceptButton, Button).PerformClick()
@@ -89,7 +91,7 @@ Public Class PrinterSettingsTests
                 Tree(f).SelectedNode = Tree(f).Nodes(1)
                 afterChange = Shown(f)
                 CloseWindow(f)
-            End Sub).Run(New Word.Application())
+            End Sub).Run(oWord)
         Call New Driver().Add("Druckerdefinitionen",
             Sub(f)
                 imageAgain = Tree(f).Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = printer).ImageIndex
@@ -101,5 +103,40 @@ Public Class PrinterSettingsTests
         Assert.Equal(0, image)
         Assert.Equal("False,True,False,True", afterChange)
         Assert.Equal(0, imageAgain)
+        Assert.Equal(printer, dialogPrinter)
+        Assert.Equal(New PrinterSettings().PrinterName, oWord.ActivePrinter)
+    End Sub
+
+    <Fact>
+    Sub CancelledPageSetupRecordsNothing()
+        Dim printer As String = Printers.First(Function(p) p <> New PrinterSettings().PrinterName)
+        Dim oWord As New Word.Application()
+        Dim Shown = Function(f As Form) String.Join(",", {"OK2", "OK3"}.Select(Function(n) Driver.Find(Of PictureBox)(f, n).Visible))
+        Dim Weiter = Sub(f As Form) Driver.Find(Of Button)(f, "Button1").PerformClick()
+        Dim afterFirst As String = Nothing, afterSecond As String = Nothing, saved As Boolean = True, wordPrinter As String = Nothing
+        Call New Driver().Add("Druckerdefinitionen",
+            Sub(f)
+                Tree(f).SelectedNode = Tree(f).Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = printer)
+                Weiter(f)
+            End Sub).Add("Seite einrichten", Sub(f) CType(f.CancelButton, Button).PerformClick()) _
+            .Add("Druckerdefinitionen",
+            Sub(f)
+                afterFirst = Shown(f)
+                wordPrinter = oWord.ActivePrinter
+                Weiter(f)
+            End Sub).Add("Seite einrichten", Sub(f) CType(f.AcceptButton, Button).PerformClick()) _
+            .Add("Seite einrichten", Sub(f) CType(f.CancelButton, Button).PerformClick()) _
+            .Add("Druckerdefinitionen",
+            Sub(f)
+                afterSecond = Shown(f)
+                saved = File.Exists(Folder & printer & ".cfg") OrElse Tree(f).SelectedNode.ImageIndex = 0
+                CloseWindow(f)
+            End Sub).Run(oWord)
+
+        Assert.Equal("False,False", afterFirst)
+        Assert.Equal(New PrinterSettings().PrinterName, wordPrinter)
+        Assert.Equal("True,False", afterSecond)
+        Assert.False(saved)
+        Assert.Equal(New PrinterSettings().PrinterName, oWord.ActivePrinter)
     End Sub
 End Class

@@ -24,6 +24,9 @@ Public Class Application
         End Get
     End Property
 
+    ' The printer whose trays the page-setup dialog offers; at first the system's default.
+    Public Property ActivePrinter() As String = New Printing.PrinterSettings().PrinterName
+
     ' The document added last.
     Public ReadOnly Property ActiveDocument() As Document
         Get
@@ -73,25 +76,27 @@ Public Class Dialog
 
     Public Property DefaultTab() As WdWordDialogTab
 
-    ' Modal; OK writes the entered trays into the active document, Cancel leaves them.
-    Public Sub Show()
+    ' Modal; OK writes the entered trays into the active document and returns -1, Cancel
+    ' leaves them and returns 0.
+    Public Function Show() As Integer
         Dim oSetup As PageSetup = _App.ActiveDocument.PageSetup
         Using oForm As New Form()
             Dim oFirst As New NumericUpDown With {.Name = "ErsteSeite", .Maximum = 32767, .Value = oSetup.FirstPageTray, .Location = New Point(120, 12)}
             Dim oOther As New NumericUpDown With {.Name = "RestlicheSeiten", .Maximum = 32767, .Value = oSetup.OtherPagesTray, .Location = New Point(120, 42)}
             Dim oOK As New Button With {.Text = "OK", .DialogResult = DialogResult.OK, .Location = New Point(40, 80)}
             Dim oCancel As New Button With {.Text = "Abbrechen", .DialogResult = DialogResult.Cancel, .Location = New Point(130, 80)}
-            oForm.Controls.AddRange({New Label With {.Text = "Erste Seite", .Location = New Point(12, 14)}, oFirst,
+            oForm.Controls.AddRange({New Label With {.Text = _App.ActivePrinter, .Location = New Point(12, 118), .AutoSize = True},
+                                     New Label With {.Text = "Erste Seite", .Location = New Point(12, 14)}, oFirst,
                                      New Label With {.Text = "Restliche Seiten", .Location = New Point(12, 44)}, oOther, oOK, oCancel})
             oForm.Text = "Seite einrichten"
-            oForm.ClientSize = New Size(260, 115)
+            oForm.ClientSize = New Size(260, 140)
             oForm.FormBorderStyle = FormBorderStyle.FixedDialog
             oForm.AcceptButton = oOK
             oForm.CancelButton = oCancel
-            If oForm.ShowDialog() = DialogResult.OK Then
-                oSetup.FirstPageTray = CInt(oFirst.Value)
-                oSetup.OtherPagesTray = CInt(oOther.Value)
-            End If
+            If oForm.ShowDialog() <> DialogResult.OK Then Return 0
+            oSetup.FirstPageTray = CInt(oFirst.Value)
+            oSetup.OtherPagesTray = CInt(oOther.Value)
+            Return -1
         End Using
-    End Sub
+    End Function
 End Class
