@@ -5,6 +5,9 @@
 Public Class PrinterSettingsTests
     Private Const Folder As String = "H:\tssettings\PrinterConfig\"
     Private ReadOnly Printers As List(Of String) = PrinterSettings.InstalledPrinters.Cast(Of String)().OrderBy(Function(p) p).ToList()
+    Private ReadOnly DefaultPrinter As String = New PrinterSettings().PrinterName
+    ' A printer that is not the default, so that choosing it in the tree changes Word's printer.
+    Private ReadOnly Chosen As String = Printers.FirstOrDefault(Function(p) p <> DefaultPrinter)
 
     Sub New()
         Printers.ForEach(Sub(p) File.Delete(Folder & p & ".cfg"))
@@ -13,6 +16,12 @@ Public Class PrinterSettingsTests
     Private Shared Function Tree(ByVal oForm As Form) As TreeView
         Return Driver.Find(Of TreeView)(oForm, "tvPrinters")
     End Function
+
+    ' Selects the printer in the tree and clicks "Weiter...".
+    Private Shared Sub Weiter(ByVal oForm As Form, ByVal Printer As String)
+        Tree(oForm).SelectedNode = Tree(oForm).Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = Printer)
+        Driver.Find(Of Button)(oForm, "Button1").PerformClick()
+    End Sub
 
     Private Shared Sub CloseWindow(ByVal oForm As Form)
         Driver.Find(Of Button)(oForm, "Button2").PerformClick()
@@ -34,7 +43,7 @@ Public Class PrinterSettingsTests
         Assert.True(Printers.Count >= 2, "CUPS-Warteschlangen fehlen")
         Assert.Equal(Printers, texts)
         Assert.Equal({0}.Concat(Enumerable.Repeat(1, Printers.Count - 1)), images)
-        Assert.Equal(New PrinterSettings().PrinterName, selected)
+        Assert.Equal(DefaultPrinter, selected)
         Assert.Equal(1, oWord.Documents.Count)
         Assert.Equal(0, oPlugin.ErrorCode)
         Assert.Equal("Keine Fehler", oPlugin.ErrorMessage)
@@ -68,7 +77,6 @@ Public Class PrinterSettingsTests
 
     <Fact>
     Sub WeiterRecordsTraysAndAChangeOfPrinterClearsSteps()
-        Dim printer As String = Printers.First(Function(p) p <> New PrinterSettings().PrinterName)
         Dim oWord As New Word.Application()
         Dim steps As String = Nothing, afterChange As String = Nothing, image As Integer = -1, imageAgain As Integer = -1, dialogPrinter As String = Nothing
         Dim Answer = Sub(f As Form, first As Integer, other As Integer)
@@ -79,10 +87,7 @@ Public Class PrinterSettingsTests
                      End Sub
         Dim Shown = Function(f As Form) String.Join(",", {"OK2", "NOK2", "OK3", "NOK3"}.Select(Function(n) Driver.Find(Of PictureBox)(f, n).Visible))
         Call New Driver().Add("Druckerdefinitionen",
-            Sub(f)
-                Tree(f).SelectedNode = Tree(f).Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = printer)
-                Driver.Find(Of Button)(f, "Button1").PerformClick()
-            End Sub).Add("Seite einrichten", Sub(f) Answer(f, 1, 2)) _
+            Sub(f) Weiter(f, Chosen)).Add("Seite einrichten", Sub(f) Answer(f, 1, 2)) _
             .Add("Seite einrichten", Sub(f) Answer(f, 4, 5)) _
             .Add("Druckerdefinitionen",
             Sub(f)
@@ -94,49 +99,44 @@ Public Class PrinterSettingsTests
             End Sub).Run(oWord)
         Call New Driver().Add("Druckerdefinitionen",
             Sub(f)
-                imageAgain = Tree(f).Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = printer).ImageIndex
+                imageAgain = Tree(f).Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = Chosen).ImageIndex
                 CloseWindow(f)
             End Sub).Run(New Word.Application())
 
-        Assert.Equal({"1", "2", "4", "5"}, File.ReadAllLines(Folder & printer & ".cfg"))
+        Assert.Equal({"1", "2", "4", "5"}, File.ReadAllLines(Folder & Chosen & ".cfg"))
         Assert.Equal("True,False,True,False", steps)
         Assert.Equal(0, image)
         Assert.Equal("False,True,False,True", afterChange)
         Assert.Equal(0, imageAgain)
-        Assert.Equal(printer, dialogPrinter)
-        Assert.Equal(New PrinterSettings().PrinterName, oWord.ActivePrinter)
+        Assert.Equal(Chosen, dialogPrinter)
+        Assert.Equal(DefaultPrinter, oWord.ActivePrinter)
     End Sub
 
     <Fact>
     Sub CancelledPageSetupRecordsNothing()
-        Dim printer As String = Printers.First(Function(p) p <> New PrinterSettings().PrinterName)
         Dim oWord As New Word.Application()
         Dim Shown = Function(f As Form) String.Join(",", {"OK2", "OK3"}.Select(Function(n) Driver.Find(Of PictureBox)(f, n).Visible))
-        Dim Weiter = Sub(f As Form) Driver.Find(Of Button)(f, "Button1").PerformClick()
         Dim afterFirst As String = Nothing, afterSecond As String = Nothing, saved As Boolean = True, wordPrinter As String = Nothing
         Call New Driver().Add("Druckerdefinitionen",
-            Sub(f)
-                Tree(f).SelectedNode = Tree(f).Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = printer)
-                Weiter(f)
-            End Sub).Add("Seite einrichten", Sub(f) CType(f.CancelButton, Button).PerformClick()) _
+            Sub(f) Weiter(f, Chosen)).Add("Seite einrichten", Sub(f) CType(f.CancelButton, Button).PerformClick()) _
             .Add("Druckerdefinitionen",
             Sub(f)
                 afterFirst = Shown(f)
                 wordPrinter = oWord.ActivePrinter
-                Weiter(f)
+                Weiter(f, Chosen)
             End Sub).Add("Seite einrichten", Sub(f) CType(f.AcceptButton, Button).PerformClick()) _
             .Add("Seite einrichten", Sub(f) CType(f.CancelButton, Button).PerformClick()) _
             .Add("Druckerdefinitionen",
             Sub(f)
                 afterSecond = Shown(f)
-                saved = File.Exists(Folder & printer & ".cfg") OrElse Tree(f).SelectedNode.ImageIndex = 0
+                saved = File.Exists(Folder & Chosen & ".cfg") OrElse Tree(f).SelectedNode.ImageIndex = 0
                 CloseWindow(f)
             End Sub).Run(oWord)
 
         Assert.Equal("False,False", afterFirst)
-        Assert.Equal(New PrinterSettings().PrinterName, wordPrinter)
+        Assert.Equal(DefaultPrinter, wordPrinter)
         Assert.Equal("True,False", afterSecond)
         Assert.False(saved)
-        Assert.Equal(New PrinterSettings().PrinterName, oWord.ActivePrinter)
+        Assert.Equal(DefaultPrinter, oWord.ActivePrinter)
     End Sub
 End Class
