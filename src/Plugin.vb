@@ -72,7 +72,6 @@ Public Class Plugin
                         ' ShowDialog blocks until the user closes the printer settings dialog.
                         oForm.ShowDialog()
                         oForm.Dispose()
-                        oForm.Dispose()
                         oForm = Nothing
 
                         ErrorCode = 0
