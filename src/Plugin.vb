@@ -26,7 +26,7 @@ Public Class Plugin
         End Set
     End Property
 
-    Public Property Error_Message() As String Implements PluginAPI.IPlugin.ErrorMessage
+    Public Property ErrorMessage() As String Implements PluginAPI.IPlugin.ErrorMessage
         Get
             Return Me._ErrorMessage
         End Get
@@ -56,7 +56,7 @@ Public Class Plugin
     End Property
 
     ''' <summary>
-    ''' Results are reported only through ErrorCode, Error_Message and Returnwert; the function's
+    ''' Results are reported only through ErrorCode, ErrorMessage and Returnwert; the function's
     ''' own return value is never assigned, so it is always Nothing.
     ''' </summary>
     Public Function Start(ByVal App As Object, ByVal Fnkt As String, ByVal Parameters As Object) As Object Implements PluginAPI.IPlugin.Start
@@ -76,10 +76,10 @@ Public Class Plugin
 
                         ErrorCode = 0
                         Returnwert = Nothing
-                        Error_Message = "Keine Fehler"
+                        ErrorMessage = "Keine Fehler"
                     Catch ex As Exception
                         ErrorCode = -1
-                        Error_Message = ex.Message
+                        ErrorMessage = ex.Message
                         Exit Function
                     End Try
                     Me.Finalize()
@@ -87,7 +87,7 @@ Public Class Plugin
                     ErrorCode = -1
                     Returnwert = Nothing
                     ' The message quotes the name as passed in, not the upper-cased form.
-                    Error_Message = "Funktion '" & Fnkt & "' ist nicht vorhanden."
+                    ErrorMessage = "Funktion '" & Fnkt & "' ist nicht vorhanden."
                     Me.Finalize()
                     ' Leaving here keeps the error status from being overwritten by the success
                     ' values below.
@@ -96,10 +96,10 @@ Public Class Plugin
 
             ErrorCode = 0
             Returnwert = Nothing
-            Error_Message = "Keine Fehler"
+            ErrorMessage = "Keine Fehler"
         Catch ex As Exception
             ErrorCode = -1
-            Error_Message = ex.Message
+            ErrorMessage = ex.Message
         End Try
         Me.Finalize()
     End Function
