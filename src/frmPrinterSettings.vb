@@ -2,10 +2,10 @@ Imports System.Drawing.Printing
 Imports Microsoft.Office.Interop
 Public Class frmPrinterSettings
 
-    Private LogoTry As Integer = 0
-    Private NormalTry As Integer = 0
-    Private ManualTry As Integer = 0
-    Private EnvelopeTry As Integer = 0
+    Private LogoTray As Integer = 0
+    Private NormalTray As Integer = 0
+    Private ManualTray As Integer = 0
+    Private EnvelopeTray As Integer = 0
     Private Filepath As String = "H:\tssettings\PrinterConfig\"
     Private p_WDapp As Word.Application
 
@@ -119,8 +119,8 @@ Public Class frmPrinterSettings
         End With
         ' Word's page setup dialog is modal, so these trays are whatever the user left in the
         ' first dialog: first page for letterhead, other pages for plain paper.
-        LogoTry = p_WDapp.Application.ActiveDocument.PageSetup.FirstPageTray
-        NormalTry = p_WDapp.Application.ActiveDocument.PageSetup.OtherPagesTray
+        LogoTray = p_WDapp.Application.ActiveDocument.PageSetup.FirstPageTray
+        NormalTray = p_WDapp.Application.ActiveDocument.PageSetup.OtherPagesTray
         NOK2.Visible = False
         OK2.Visible = True
 
@@ -132,8 +132,8 @@ Public Class frmPrinterSettings
             End If
         End With
         ' The same dialog is shown a second time, so this pair is manual feed and envelopes.
-        ManualTry = p_WDapp.Application.ActiveDocument.PageSetup.FirstPageTray
-        EnvelopeTry = p_WDapp.Application.ActiveDocument.PageSetup.OtherPagesTray
+        ManualTray = p_WDapp.Application.ActiveDocument.PageSetup.FirstPageTray
+        EnvelopeTray = p_WDapp.Application.ActiveDocument.PageSetup.OtherPagesTray
         NOK3.Visible = False
         OK3.Visible = True
         p_WDapp.ActivePrinter = WordPrinter
@@ -153,10 +153,10 @@ Public Class frmPrinterSettings
 
         ' The file holds four values, one per line, in this order; anything reading it must use
         ' the same order.
-        WriteLine(1, LogoTry)
-        WriteLine(1, NormalTry)
-        WriteLine(1, ManualTry)
-        WriteLine(1, EnvelopeTry)
+        WriteLine(1, LogoTray)
+        WriteLine(1, NormalTray)
+        WriteLine(1, ManualTray)
+        WriteLine(1, EnvelopeTray)
 
 
         FileClose(1)
