@@ -26,8 +26,7 @@ Public Class frmPrinterSettings
 
     Private Sub frmPrinterSettings_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim printername As String
-        Dim count As Integer = 0
-        Dim temp As Integer = 0
+        Dim index As Integer = 0
         For Each printername In PrinterSettings.InstalledPrinters
             Dim tnode As New TreeNode
             tnode.Text = printername
@@ -42,14 +41,13 @@ Public Class frmPrinterSettings
             End If
 
             tvPrinters.Nodes.Add(tnode)
-            tvPrinters.SelectedNode = tvPrinters.Nodes(temp)
-            temp = temp + 1
+            tvPrinters.SelectedNode = tvPrinters.Nodes(index)
+            index = index + 1
         Next
         SortNodes(tvPrinters.Nodes, True)
         'Default-Drucker finden und anzeigen
         tvPrinters.Nodes.Find(DefaultPrinterName, True)
-        Dim AllNodes As System.Windows.Forms.TreeNodeCollection = tvPrinters.Nodes
-        For Each Tn As TreeNode In AllNodes
+        For Each Tn As TreeNode In tvPrinters.Nodes
             If Tn.Text = DefaultPrinterName() Then
                 tvPrinters.SelectedNode = Tn
             End If
