@@ -165,7 +165,7 @@ Public Class frmPrinterSettings
     ''' </summary>
     Private Sub tvPrinters_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles tvPrinters.AfterSelect
         NOK1.Visible = False
-        OK2.Visible = True
+        OK1.Visible = True
         NOK2.Visible = True
         OK2.Visible = False
         NOK3.Visible = True
